@@ -42,8 +42,8 @@ Public Class PriceList
     Dim PLSSeed As Integer
     Dim PLStartbtn As New Button
     Private Sub PriceList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        PCNo = Cover.PCNoValue()
-        Session = Cover.SessionValue()
+        PCNo = Cover.PCNoValue
+        Session = Cover.SessionValue
         DateBox = Cover.DateValue
         MonthBox = Cover.MonthValue
         YearBox = Cover.YearValue
@@ -681,7 +681,7 @@ Public Class PriceList
             PLLogTimer.Enabled = False
             PLStartbtn.Visible = False
             ' A code of 4 leads to Ending, so the button reads Finish.
-            If Cover.PLCode() = 4 Then
+            If Cover.PLCode = 4 Then
                 PLNextSection.Text = "Finish"
             Else
                 PLNextSection.Text = "Next Part"
@@ -737,13 +737,13 @@ Public Class PriceList
         End If
     End Sub
     Private Sub PLEnterNextSession()
-        If Cover.PLCode() = 1 Then
+        If Cover.PLCode = 1 Then
             Cover.section2.Show()
-        ElseIf Cover.PLCode() = 2 Then
+        ElseIf Cover.PLCode = 2 Then
             Cover.section3.Show()
-        ElseIf Cover.PLCode() = 3 Then
+        ElseIf Cover.PLCode = 3 Then
             Cover.section4.Show()
-        ElseIf Cover.PLCode() = 4 Then
+        ElseIf Cover.PLCode = 4 Then
             Ending.Show()
         End If
     End Sub
