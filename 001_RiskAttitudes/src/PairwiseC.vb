@@ -163,54 +163,10 @@ Public Class PairwiseC
             LeftProbX = CSng(PCP(2))
             LeftY = CSng(PCP(3))
             LeftProbY = 1 - LeftProbX
-            ' A chance of exactly 0 or 1 shows one "for sure" line instead of the two-outcome
-            ' text; with chance 0 the sure prize is Y.
-            If LeftProbX <> 0 And LeftProbX <> 1 Then
-                Label3.Visible = True
-                Label4.Visible = True
-                Label6.Visible = True
-                Label7.Visible = True
-                LeftCertaintyLabel.Visible = False
-                Label4.Text = "receive" + " " + "£" + CStr(LeftX) + " with chance " + CStr(LeftProbX)
-                Label7.Text = "receive" + " " + "£" + CStr(LeftY) + " with chance " + CStr(LeftProbY)
-            Else
-                Label3.Visible = False
-                Label4.Visible = False
-                Label6.Visible = False
-                Label7.Visible = False
-                LeftCertaintyLabel.Visible = True
-                If LeftProbX = 1 Then
-                    LeftCertaintyLabel.Text = "You will receive " + "£" + CStr(LeftX) + " for sure"
-                ElseIf LeftProbY = 1 Then
-                    LeftCertaintyLabel.Text = "You will receive " + "£" + CStr(LeftY) + " for sure"
-                End If
-            End If
-
             RightX = CSng(PCP(4))
             RightProbX = CSng(PCP(5))
             RightY = CSng(PCP(6))
             RightProbY = 1 - RightProbX
-            If RightProbX <> 0 And RightProbX <> 1 Then
-                Label9.Visible = True
-                Label10.Visible = True
-                Label12.Visible = True
-                Label13.Visible = True
-                RightCertaintyLabel.Visible = False
-                Label10.Text = "receive" + " " + "£" + CStr(RightX) + " with chance " + CStr(RightProbX)
-                Label13.Text = "receive" + " " + "£" + CStr(RightY) + " with chance " + CStr(RightProbY)
-            Else
-                Label9.Visible = False
-                Label10.Visible = False
-                Label12.Visible = False
-                Label13.Visible = False
-                RightCertaintyLabel.Visible = True
-                If RightProbX = 1 Then
-                    RightCertaintyLabel.Text = "You will receive " + "£" + CStr(RightX) + " for sure"
-                ElseIf RightProbY = 1 Then
-                    RightCertaintyLabel.Text = "You will receive " + "£" + CStr(RightY) + " for sure"
-                End If
-            End If
-
         Else
 
             LeftX = CSng(PCP(4))
@@ -223,6 +179,50 @@ Public Class PairwiseC
             RightY = CSng(PCP(3))
             RightProbY = 1 - RightProbX
 
+        End If
+
+        ' A chance of exactly 0 or 1 shows one "for sure" line instead of the two-outcome
+        ' text; with chance 0 the sure prize is Y.
+        If LeftProbX <> 0 And LeftProbX <> 1 Then
+            Label3.Visible = True
+            Label4.Visible = True
+            Label6.Visible = True
+            Label7.Visible = True
+            LeftCertaintyLabel.Visible = False
+            Label4.Text = "receive" + " " + "£" + CStr(LeftX) + " with chance " + CStr(LeftProbX)
+            Label7.Text = "receive" + " " + "£" + CStr(LeftY) + " with chance " + CStr(LeftProbY)
+        Else
+            Label3.Visible = False
+            Label4.Visible = False
+            Label6.Visible = False
+            Label7.Visible = False
+            LeftCertaintyLabel.Visible = True
+            If LeftProbX = 1 Then
+                LeftCertaintyLabel.Text = "You will receive " + "£" + CStr(LeftX) + " for sure"
+            ElseIf LeftProbY = 1 Then
+                LeftCertaintyLabel.Text = "You will receive " + "£" + CStr(LeftY) + " for sure"
+            End If
+        End If
+
+        If RightProbX <> 0 And RightProbX <> 1 Then
+            Label9.Visible = True
+            Label10.Visible = True
+            Label12.Visible = True
+            Label13.Visible = True
+            RightCertaintyLabel.Visible = False
+            Label10.Text = "receive" + " " + "£" + CStr(RightX) + " with chance " + CStr(RightProbX)
+            Label13.Text = "receive" + " " + "£" + CStr(RightY) + " with chance " + CStr(RightProbY)
+        Else
+            Label9.Visible = False
+            Label10.Visible = False
+            Label12.Visible = False
+            Label13.Visible = False
+            RightCertaintyLabel.Visible = True
+            If RightProbX = 1 Then
+                RightCertaintyLabel.Text = "You will receive " + "£" + CStr(RightX) + " for sure"
+            ElseIf RightProbY = 1 Then
+                RightCertaintyLabel.Text = "You will receive " + "£" + CStr(RightY) + " for sure"
+            End If
         End If
 
         ' Largest prize of the pair, rounded to Integer; both panels draw money ticks 1 to k, so

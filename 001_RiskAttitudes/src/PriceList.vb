@@ -350,6 +350,7 @@ Public Class PriceList
                 PLPanels(k).Left = PLPanels(k - q).Left + PLPanels(k).Width + 10
             End If
             Me.Controls.Add(PLPanels(k))
+            Application.DoEvents()
             'Draw background axis and the lottery
             Dim G As Graphics = PLPanels(k).CreateGraphics
             xs = 10    '10 levels of money; we can make it variable

@@ -188,6 +188,7 @@ Public Class PLPlayOut
                 PLPanels(i).Left = PLPanels(i - q).Left + PLPanels(i).Width + 10
             End If
             PLPanel.Controls.Add(PLPanels(i))
+            Application.DoEvents()
             g = PLPanels(i).CreateGraphics()
             xs = 10
             ys = 15
@@ -251,6 +252,7 @@ Public Class PLPlayOut
             PLPanels(i).Left = i * (PLPanel.Width - 2 * PLPanels(1).Width) / 3 + (i - 1) * PLPanels(i).Width
             PLPanels(i).Top = (PLPanel.Height - PLPanels(1).Height) / 2
             PLPanel.Controls.Add(PLPanels(i))
+            Application.DoEvents()
             g = PLPanels(i).CreateGraphics()
             xs = 10
             ys = 15
@@ -311,6 +313,7 @@ Public Class PLPlayOut
             PLPanels(i).Left = 15
             PLPanels(i).Top = PLPanel.Height / 10
             PLPanel.Controls.Add(PLPanels(i))
+            Application.DoEvents()
             g = PLPanels(i).CreateGraphics()
             xs = 10
             ys = 15
