@@ -42,11 +42,20 @@ Public Class RAPlayOutTests
     Public Sub AllocationPaysRedUpToItsChanceAndYellowAbove()
         OnOwnThread(
             Sub()
-                WriteResults("Allo", "5 40 8 60 6 0.4 2 1")
+                File.Delete(Path.Combine(Folder, "31-S2-06-Nov-2014-Allo.txt"))
                 OpenPart("1")
                 Dim screen = PO.Forms.AlloPlayOut
+                Assert.Equal("Please enter a number.", MsgBoxText(Sub() screen.AlloDrawBtn.PerformClick()))
+                screen.AlloNoBox.Text = "5"
+                Assert.StartsWith("Could not find file", MsgBoxText(Sub() screen.AlloDrawBtn.PerformClick()))
+                WriteResults("Allo", "5 40 8 60 6 0.4 2 1")
+                For Each problem In {"6", "90"}
+                    screen.AlloNoBox.Text = problem
+                    Assert.Equal("No result for this problem.", MsgBoxText(Sub() screen.AlloDrawBtn.PerformClick()))
+                Next
                 screen.AlloNoBox.Text = "5"
                 screen.AlloDrawBtn.PerformClick()
+                Assert.Equal("Please enter a number.", MsgBoxText(Sub() screen.AlloPayBtn.PerformClick()))
                 For Each draw In {("40", "£8"), ("41", "£6")}
                     screen.AlloStateBox.Text = draw.Item1
                     screen.AlloPayBtn.PerformClick()
@@ -86,6 +95,21 @@ Public Class RAPlayOutTests
                     screen.PCPayBtn.PerformClick()
                     Assert.Equal(draw.Item2, screen.PCPayoffLabel.Text)
                 Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PairwiseChoiceReadsTheLastProblemOfAnUnfinishedPart()
+        OnOwnThread(
+            Sub()
+                WriteResults("PC", "3 2 4 0.5 12", "7 1 15 0.3 0")
+                OpenPart("3")
+                Dim screen = PO.Forms.PCPlayOut
+                screen.PCNoBox.Text = "7"
+                screen.PCDrawBtn.PerformClick()
+                screen.PCStateBox.Text = "30"
+                screen.PCPayBtn.PerformClick()
+                Assert.Equal("£15", screen.PCPayoffLabel.Text)
             End Sub)
     End Sub
 

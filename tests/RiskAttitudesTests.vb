@@ -40,6 +40,17 @@ Public Class RiskAttitudesTests
                 Assert.Equal(24, orders.Distinct().Count())
                 Assert.Equal("Allocation PairwiseC PriceList BDM", orders(3))
                 Assert.Equal("PairwiseC Allocation BDM PriceList", orders(12))
+
+                ' A Computer No. with no order is refused, and the cover stays as it is.
+                For Each computer In {"", "abc", "25"}
+                    Dim cover As New Risk_Attitudes.Cover()
+                    cover.Show()
+                    cover.PCNoBox.Text = computer
+                    Assert.Equal("Computer No. Error", MsgBoxText(Sub() cover.CoverNext.PerformClick()))
+                    Assert.Null(cover.section1)
+                    Assert.True(cover.CoverNext.Visible)
+                    cover.Dispose()
+                Next
             End Sub)
     End Sub
 
@@ -48,9 +59,20 @@ Public Class RiskAttitudesTests
         OnOwnThread(
             Sub()
                 Dim control = Path.Combine(Folder, "ControlFile.txt")
-                File.WriteAllText(control, "0")
+                ' A missing or empty file, and a go signal before Next, leave Start hidden.
+                File.Delete(control)
                 Dim cover = RA.Forms.Cover
                 cover.Show()
+                Dim ticks = Now.AddSeconds(1.5)
+                WaitFor(Function() Now > ticks)
+                File.WriteAllText(control, "")
+                ticks = Now.AddSeconds(1.5)
+                WaitFor(Function() Now > ticks)
+                File.WriteAllText(control, "1")
+                ticks = Now.AddSeconds(1.5)
+                WaitFor(Function() Now > ticks)
+                Assert.False(cover.CoverStart.Visible)
+                File.WriteAllText(control, "0")
                 cover.PCNoBox.Text = "4"
                 cover.CoverNext.PerformClick()
                 WaitFor(Function() Not cover.CoverStart.Visible)

@@ -307,6 +307,9 @@ Public Class Allocation
         dc.DrawString("Money", MyFont, Brushes.Black, CInt(x0 - 20), CInt(y1 - 16))
 
         dc.DrawString("Disk", MyFont, Brushes.Black, CInt(x1 - 15), CInt(y0 + 5))
+        dc.Dispose()
+        MyPen.Dispose()
+        MyFont.Dispose()
     End Sub
 
     ''' <summary>

@@ -31,10 +31,14 @@ Public Class Cover
     End Sub
 
     ''' <summary>
-    ''' The entries are stored as raw text with no checks, and only PCNoValue is read on this
-    ''' screen.
+    ''' The entries are stored as raw text, and only PCNoValue is read on this screen: a
+    ''' Computer No. that is not a number, or is above 24, is refused, as it has no order.
     ''' </summary>
     Private Sub CoverNext_Click(sender As System.Object, e As System.EventArgs) Handles CoverNext.Click
+        If Not IsNumeric(PCNoBox.Text) OrElse CDbl(PCNoBox.Text) > 24 Then
+            MsgBox("Computer No. Error")
+            Exit Sub
+        End If
         'Data Storage to Variables
         PCNoValue = PCNoBox.Text
         DateValue = DateBox.Text
@@ -115,9 +119,8 @@ Public Class Cover
         section(2) = BDM
         section(3) = PairwiseC
         section(4) = PriceList
-        ' CDbl raises an exception on text that is not a number. Values above 24 match no branch,
-        ' so section1 to section4 and the codes stay unset. A value of 0 or below follows computer
-        ' 2's order.
+        ' CoverNext_Click lets only numbers up to 24 through. A value of 0 or below follows
+        ' computer 2's order.
         If CDbl(PCNoValue) <= 6 Then
             'Experiment Start with Allocation
             section1 = Allocation
@@ -378,11 +381,13 @@ Public Class Cover
 
     Private Sub StartCtrl_Tick(sender As System.Object, e As System.EventArgs) Handles StartCtrl.Tick
         ControlFile = Application.StartupPath & "\ControlFile.txt"
+        ' A missing or empty file, as while the experimenter edits it, waits for the next tick.
+        If Not System.IO.File.Exists(ControlFile) Then Exit Sub
         Dim strArr As String() = System.IO.File.ReadAllLines(ControlFile)
+        If strArr.Length = 0 OrElse Not IsNumeric(strArr(0)) Then Exit Sub
         ' The first line of ControlFile.txt is the go signal, and only the value 1 shows and
-        ' enables Start. The file must exist in the program's folder and its first line must parse
-        ' as a number, or this tick raises an exception.
-        If CDbl(strArr(0)) = 1 Then
+        ' enables Start, once Next has set the order of the sections.
+        If CDbl(strArr(0)) = 1 And section1 IsNot Nothing Then
             CoverStart.Visible = True
             CoverStart.Enabled = True
         Else

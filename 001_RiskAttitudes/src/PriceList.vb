@@ -150,6 +150,8 @@ Public Class PriceList
         PLStartbtn.Text = "Next"
         PLDrawPanel()
 
+        ' The last problem's Confirm, hidden when it was clicked, gives way to a new one.
+        If PLConfirm IsNot Nothing Then PLConfirm.Dispose()
         PLConfirm = New Button()
         PLConfirm.Name = "PLConfirmbtn"
         PLConfirm.Height = Me.Height - (Me.Height - 25 * (q / 2 + 1)) - 75
@@ -337,7 +339,7 @@ Public Class PriceList
             ' right half. Each right panel sits just to the right of its left partner k - q. q
             ' must be even so that q / 2 rows fit in each column.
             If k <= q / 2 Then
-                PLPanels(k).Top = 28 + 8 + (PLPanels(k).Height + 5) * (k - (1 + q / 2 * 0))
+                PLPanels(k).Top = 0 + 25 + 5 + (PLPanels(k).Height + 5) * (k - (1 + q / 2 * 0))
                 PLPanels(k).Left = 15
             ElseIf k >= q / 2 + 1 And k <= q Then
                 PLPanels(k).Top = 0 + 25 + 5 + (PLPanels(k).Height + 5) * (k - (1 + q / 2 * 1))
@@ -384,6 +386,7 @@ Public Class PriceList
             G.DrawString(CStr(0), PanelFont, Brushes.Black, CType(x0 - 10, Single), CType(y0 + 2, Single))
             G.DrawString("Money", PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 - 8, Single))
             G.DrawString("Disk", PanelFont, Brushes.Black, CType(x1 - 5, Single), CType(y0 + 2, Single))
+            G.Dispose()
 
             If k <= q Then
                 PLP = PLProblem(k + q * (l - 1) + l - 1).Split(" ")
@@ -453,6 +456,8 @@ Public Class PriceList
             AddHandler PLPanels(k).Click, AddressOf PLPanelsClick
 
         Next
+        PanelLine.Dispose()
+        PanelFont.Dispose()
 
     End Sub
     ''' <summary>
@@ -495,6 +500,9 @@ Public Class PriceList
         G.DrawString(CStr(0), PanelFont, Brushes.Black, CType(x0 - 10, Single), CType(y0 + 2, Single))
         G.DrawString("Money", PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 - 8, Single))
         G.DrawString("Disk", PanelFont, Brushes.Black, CType(x1 - 5, Single), CType(y0 + 2, Single))
+        G.Dispose()
+        PanelLine.Dispose()
+        PanelFont.Dispose()
 
         If m <= q Then
             ' Translate Lotteries
@@ -594,6 +602,9 @@ Public Class PriceList
         G.DrawString(CStr(0), PanelFont, Brushes.Black, CType(x0 - 10, Single), CType(y0 + 2, Single))
         G.DrawString("Money", PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 - 8, Single))
         G.DrawString("Disk", PanelFont, Brushes.Black, CType(x1 - 5, Single), CType(y0 + 2, Single))
+        G.Dispose()
+        PanelLine.Dispose()
+        PanelFont.Dispose()
 
         If m <= q Then
             ' Translate Lotteries
@@ -671,6 +682,7 @@ Public Class PriceList
         ' PLDrawPanel rebuilds the panels for every problem.
         For i As Integer = 1 To 2 * q
             Me.Controls.Remove(PLPanels(i))
+            PLPanels(i).Dispose()
         Next
         ' PLSSeed is a zero-based position in PLSPNum, and l is the problem number at that
         ' position.

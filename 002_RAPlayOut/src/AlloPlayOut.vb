@@ -43,10 +43,21 @@ Public Class AlloPlayOut
     End Sub
 
     Private Sub AlloDrawBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlloDrawBtn.Click
-        ReadAlloResults()
+        If Not IsNumeric(AlloNoBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
+        Try
+            ReadAlloResults()
+        Catch ex As System.IO.FileNotFoundException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         Dim Number As Integer = AlloNoBox.Text
-        ' A problem number with no line in the file leaves Nothing in its slot, so the Split below
-        ' throws.
+        If Number < 0 OrElse Number > UBound(AlloResultsRearrange) OrElse AlloResultsRearrange(Number) Is Nothing Then
+            MsgBox("No result for this problem.")
+            Exit Sub
+        End If
         Dim ResultLine As String = AlloResultsRearrange(Number)
 
         ' Fields are split on single spaces. Field 2 is the red amount, field 4 the yellow amount
@@ -77,6 +88,10 @@ Public Class AlloPlayOut
     End Sub
 
     Private Sub AlloPayBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlloPayBtn.Click
+        If Not IsNumeric(AlloStateBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
         RealState = AlloStateBox.Text / 100
 
         ' The entered number is a percentage, so 35 becomes 0.35. Red wins whenever it is at or
@@ -157,6 +172,9 @@ Public Class AlloPlayOut
 
         g.DrawString("Money", f1, Brushes.Black, x0 - 20, y1 - 16)
         g.DrawString("Disk", f1, Brushes.Black, x1 - 15, y0 + 10)
+        g.Dispose()
+        p1.Dispose()
+        f1.Dispose()
     End Sub
 
     Private Sub AlloDrawRed()
@@ -209,6 +227,9 @@ Public Class AlloPlayOut
         g.DrawLine(p1, xb, yb, xc, yc)
         g.DrawString(CStr(Payoff), f1, Brushes.Red, xa - 40, ya)
         g.DrawString(AlloStateBox.Text, f1, Brushes.Red, xc, yc + 10)
+        g.Dispose()
+        p1.Dispose()
+        f1.Dispose()
     End Sub
 
     Private Sub AlloInterface()

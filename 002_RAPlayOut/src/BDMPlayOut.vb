@@ -28,12 +28,24 @@ Public Class BDMPlayOut
     End Sub
 
     Private Sub BDMDrawBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDMDrawBtn.Click
-        ReadBDMResults()
+        If Not IsNumeric(BDMNoBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
+        Try
+            ReadBDMResults()
+        Catch ex As System.IO.FileNotFoundException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         Dim No As Integer
         Dim ResultsString As String
         Dim ResultsArray() As String
         No = CInt(BDMNoBox.Text)
-        ' A problem number with no line in the file leaves Nothing here, and Split then fails.
+        If No < 0 OrElse No > UBound(BDMResultsRearrange) OrElse BDMResultsRearrange(No) Is Nothing Then
+            MsgBox("No result for this problem.")
+            Exit Sub
+        End If
         ResultsString = BDMResultsRearrange(No)
         ' Fields by position are 0 problem number, 1 SellValue, 2 LotX, 3 LotProbX and 4 LotY.
         ResultsArray = ResultsString.Split(" "c)
@@ -60,6 +72,10 @@ Public Class BDMPlayOut
 
     End Sub
     Private Sub BDMPayBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDMPayBtn.Click
+        If Not IsNumeric(BDMStateBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
         ' The random number is typed as a percentage, so 50 becomes 0.5 on the same scale as the
         ' shares.
         RealState = CDbl(BDMStateBox.Text) / 100
@@ -224,6 +240,9 @@ Public Class BDMPlayOut
         g.DrawLine(pn, xb, yb, xc, yc)
         g.DrawString(Payoff, fn, Brushes.Red, CSng(xa - 40), CSng(ya))
         g.DrawString(BDMStateBox.Text, fn, Brushes.Red, CSng(xc), CSng(yc + 10))
+        g.Dispose()
+        pn.Dispose()
+        fn.Dispose()
     End Sub
     Private Sub BDMInterface()
 

@@ -34,11 +34,23 @@ Public Class PCPlayOut
         PCInterface()
     End Sub
     Private Sub PCDrawBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCDrawBtn.Click
-        ReadPCResults()
+        If Not IsNumeric(PCNoBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
+        Try
+            ReadPCResults()
+        Catch ex As System.IO.FileNotFoundException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         Dim i As Integer = Me.PCNoBox.Text
+        If i < 0 OrElse i > UBound(PCResultsRearrange) OrElse PCResultsRearrange(i) Is Nothing Then
+            MsgBox("No result for this problem.")
+            Exit Sub
+        End If
         ' Fields are split on single spaces: 0 problem number, 1 colour, 2 first prize, 3 its
-        ' probability, 4 second prize. A problem with no saved line leaves Nothing here, and Split
-        ' then throws.
+        ' probability, 4 second prize.
         Dim PCResultSplit() As String = Me.PCResultsRearrange(i).Split(" ")
 
         ColourFactor = PCResultSplit(1)
@@ -68,6 +80,10 @@ Public Class PCPlayOut
     End Sub
 
     Private Sub PCPayBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCPayBtn.Click
+        If Not IsNumeric(PCStateBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
         ' The random number is a percentage on the same 0–100 scale as the horizontal axis. For
         ' example, 37 becomes 0.37.
         RealState = Me.PCStateBox.Text / 100
@@ -93,10 +109,12 @@ Public Class PCPlayOut
         PCResultsSum = System.IO.File.ReadAllLines(StrPCResults)
         Dim PCResultsSumSplit() As String
         Dim i, j As Integer
-        ' There are slots for problem numbers 0 to 81. A larger number in field 0 throws.
+        ' There are slots for problem numbers 0 to 81. A larger number in field 0 throws. The
+        ' draw line that ends a finished part has no number in field 0 and is passed over.
         ReDim Me.PCResultsRearrange(81)
-        For j = 0 To UBound(PCResultsSum) - 1
+        For j = 0 To UBound(PCResultsSum)
             PCResultsSumSplit = PCResultsSum(j).Split(" ")
+            If Not IsNumeric(PCResultsSumSplit(0)) Then Continue For
             i = PCResultsSumSplit(0)
             PCResultsRearrange(i) = PCResultsSum(j)
         Next
@@ -138,6 +156,9 @@ Public Class PCPlayOut
         g.DrawString(0, axisFont, Brushes.Black, x0 - 10, y0 + 5)
         g.DrawString("Money", axisFont, Brushes.Black, x0 - 20, y1 - 16)
         g.DrawString("Disk", axisFont, Brushes.Black, x1 - 15, y0 + 10)
+        g.Dispose()
+        axisPen.Dispose()
+        axisFont.Dispose()
     End Sub
     Private Sub PCDrawYellow()
         Dim g As Graphics = PCPanel.CreateGraphics
@@ -199,6 +220,9 @@ Public Class PCPlayOut
         g.DrawLine(pen01, xb, yb, xc, yc)
         g.DrawString(Payoff, labelFont, Brushes.Red, xa - 40, ya)
         g.DrawString(PCStateBox.Text, labelFont, Brushes.Red, xc, yc + 10)
+        g.Dispose()
+        pen01.Dispose()
+        labelFont.Dispose()
     End Sub
 
     Private Sub PCInterface()

@@ -51,11 +51,23 @@ Public Class PLPlayOut
     End Sub
 
     Private Sub PLDrawBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PLDrawBtn.Click
-        ' CInt throws on non-numeric text. The problem number must be at least 1 and have a line
-        ' in the results file.
+        ' The problem number must be at least 1 and have a line in the results file.
+        If Not IsNumeric(PLNoBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
         l = CInt(PLNoBox.Text)
         ReadPLParameters()
-        ReadPLResults()
+        Try
+            ReadPLResults()
+        Catch ex As System.IO.FileNotFoundException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
+        If l < 0 OrElse l > UBound(PLResultsRearrange) OrElse PLResultsRearrange(l) Is Nothing Then
+            MsgBox("No result for this problem.")
+            Exit Sub
+        End If
         ' Field 0 is the problem number. Fields 1 to 10 are the left-hand choices, 1 for selected
         ' and 0 for not.
         Dim PLSelect() As String = PLResultsRearrange(l).Split(" "c)
@@ -81,10 +93,15 @@ Public Class PLPlayOut
     End Sub
 
     Private Sub PLPairBtn_Click(sender As Object, e As EventArgs) Handles PLPairBtn.Click
+        If Not IsNumeric(PLPairBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
         ' The charts must be removed here because PLDrawPair replaces the PLPanels array, and
         ' after that they can no longer be reached through it.
         For j = 1 To 2 * q
             Me.PLPanel.Controls.Remove(PLPanels(j))
+            PLPanels(j).Dispose()
         Next
         ' The repaint clears the middle line and anything else drawn directly on PLPanel.
         PLPanel.Refresh()
@@ -96,8 +113,13 @@ Public Class PLPlayOut
     End Sub
 
     Private Sub PLPayBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PLPayBtn.Click
+        If Not IsNumeric(PLStateBox.Text) Then
+            MsgBox("Please enter a number.")
+            Exit Sub
+        End If
         For j = 1 To 2
             Me.PLPanel.Controls.Remove(PLPanels(j))
+            PLPanels(j).Dispose()
         Next
         PLPanel.Refresh()
         ' The random number is entered on a 0 to 100 scale, so 37 becomes 0.37.
@@ -145,7 +167,7 @@ Public Class PLPlayOut
         ' overwritten.
         Dim i, l As Integer
         ' Problem numbers run from 0 to 100, and a larger one throws. A duplicate keeps the later
-        ' line. A missing one stays Nothing, and the Split in PLDrawBtn_Click then throws.
+        ' line. A missing one stays Nothing, and PLDrawBtn_Click then refuses it.
         ReDim PLResultsRearrange(0 To 100)
         For i = 0 To UBound(PLResultsSum)
             Dim v() As String = PLResultsSum(i).Split(" "c)
@@ -220,6 +242,7 @@ Public Class PLPlayOut
             g.DrawString(CStr(0), PLFont, Brushes.Black, x0 - 10, y0 + 5)
             g.DrawString("Money", PLFont, Brushes.Black, x0 - 20, y1 - 7)
             g.DrawString("Disk", PLFont, Brushes.Black, x1 - 5, y0 + 1)
+            g.Dispose()
             ' Here the panel index and the option number are the same; in the pair and payoff
             ' views they differ.
             k = i
@@ -281,6 +304,7 @@ Public Class PLPlayOut
             g.DrawString(CStr(0), PLFont, Brushes.Black, x0 - 10, y0 + 5)
             g.DrawString("Money", PLFont, Brushes.Black, x0 - 20, y1 - 7)
             g.DrawString("Disk", PLFont, Brushes.Black, x1 - 5, y0 + 1)
+            g.Dispose()
             k = i
             ' Pair p shows left option p and right option p + q, so pair 3 gives options 3 and 13.
             ' PLPairBox must hold a number from 1 to q.
@@ -342,6 +366,7 @@ Public Class PLPlayOut
             g.DrawString(CStr(0), PLFont, Brushes.Black, x0 - 10, y0 + 5)
             g.DrawString("Money", PLFont, Brushes.Black, x0 - 20, y1 - 7)
             g.DrawString("Disk", PLFont, Brushes.Black, x1 - 5, y0 + 1)
+            g.Dispose()
             k = i
             m = PayoffPanelNo
             DrawSelectedPanel()
@@ -413,6 +438,9 @@ Public Class PLPlayOut
         g.DrawLine(PLPen3, xb, yb, xc, yc)
         g.DrawString(CStr(Payoff), PLFont2, Brushes.Red, xa - 40, ya)
         g.DrawString(PLStateBox.Text, PLFont2, Brushes.Red, xc, yc + 10)
+        g.Dispose()
+        PLPen3.Dispose()
+        PLFont2.Dispose()
     End Sub
 
     Private Sub PLDrawRedL()
@@ -528,6 +556,8 @@ Public Class PLPlayOut
         yms = 10
         yme = PLPanel.Height - 10
         g.DrawLine(PLPen, xms, yms, xme, yme)
+        g.Dispose()
+        PLPen.Dispose()
     End Sub
 
     Private Sub PLInterface()
