@@ -122,6 +122,8 @@ Public Class RAPlayOutTests
                 Dim screen = PO.Forms.PLPlayOut
                 screen.PLNoBox.Text = "17"
                 screen.PLDrawBtn.PerformClick()
+                screen.PLPairBox.Text = "11"
+                Assert.Equal("Please enter a number from 1 to 10.", MsgBoxText(Sub() screen.PLPairBtn.PerformClick()))
                 screen.PLPairBox.Text = "4"
                 screen.PLPairBtn.PerformClick()
                 screen.PLStateBox.Text = "41"

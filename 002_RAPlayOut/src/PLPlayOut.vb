@@ -93,8 +93,8 @@ Public Class PLPlayOut
     End Sub
 
     Private Sub PLPairBtn_Click(sender As Object, e As EventArgs) Handles PLPairBtn.Click
-        If Not IsNumeric(PLPairBox.Text) Then
-            MsgBox("Please enter a number.")
+        If Not IsNumeric(PLPairBox.Text) OrElse CInt(PLPairBox.Text) < 1 OrElse CInt(PLPairBox.Text) > q Then
+            MsgBox("Please enter a number from 1 to " & q & ".")
             Exit Sub
         End If
         ' The charts must be removed here because PLDrawPair replaces the PLPanels array, and
