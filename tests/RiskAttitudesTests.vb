@@ -60,17 +60,13 @@ Public Class RiskAttitudesTests
             Sub()
                 Dim control = Path.Combine(Folder, "ControlFile.txt")
                 ' A missing or empty file, and a go signal before Next, leave Start hidden.
-                File.Delete(control)
                 Dim cover = RA.Forms.Cover
                 cover.Show()
-                Dim ticks = Now.AddSeconds(1.5)
-                WaitFor(Function() Now > ticks)
-                File.WriteAllText(control, "")
-                ticks = Now.AddSeconds(1.5)
-                WaitFor(Function() Now > ticks)
-                File.WriteAllText(control, "1")
-                ticks = Now.AddSeconds(1.5)
-                WaitFor(Function() Now > ticks)
+                For Each signal In {Nothing, "", "1"}
+                    If signal Is Nothing Then File.Delete(control) Else File.WriteAllText(control, signal)
+                    Dim ticks = Now.AddSeconds(1.5)
+                    WaitFor(Function() Now > ticks)
+                Next
                 Assert.False(cover.CoverStart.Visible)
                 File.WriteAllText(control, "0")
                 cover.PCNoBox.Text = "4"
