@@ -208,8 +208,8 @@ Public Class RiskAttitudesTests
                 pc.PCTimer.Interval = 1
                 For i = 1 To 80
                     pc.PCStartBtn.PerformClick()
-                    WaitFor(Function() pc.ChoiceRignt.Enabled)
-                    pc.ChoiceRignt.PerformClick()
+                    WaitFor(Function() pc.ChoiceRight.Enabled)
+                    pc.ChoiceRight.PerformClick()
                 Next
                 pc.PCNextSection.PerformClick()
 

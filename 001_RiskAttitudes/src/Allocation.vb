@@ -47,7 +47,7 @@ Public Class Allocation
     Dim AlloOriPNum As New ArrayList
     Dim AlloSPNum() As Integer
     Dim AlloPLeft As Integer
-    Dim AlloSSeed As Integer
+    Dim AlloSIndex As Integer
 #End Region
 
     Private Sub Allocation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -80,20 +80,18 @@ Public Class Allocation
         ' results and click logs; a rerun with the same PC, session and date overwrites the
         ' earlier files.
         Dim Allo_Results_File As System.IO.StreamWriter = New System.IO.StreamWriter(AlloResults)
-        Allo_Results_File.Dispose()
         Allo_Results_File.Close()
 
         AlloClickLog = Application.StartupPath & "\" & PCNo & "-S" & Session & "-" & DateBox & "-" & MonthBox & "-" & YearBox & "-AlloClickLog.txt"
         Dim AlloClick_Log_File As System.IO.StreamWriter = New System.IO.StreamWriter(AlloClickLog)
-        AlloClick_Log_File.Dispose()
         AlloClick_Log_File.Close()
 
         AlloRefreshValues()
-        ' AlloSuffle must run before the next lines, because it sizes and fills AlloSPNum.
-        AlloSuffle()
+        ' AlloShuffle must run before the next lines, because it sizes and fills AlloSPNum.
+        AlloShuffle()
 
-        AlloSSeed = 0
-        AlloProblemNo = AlloSPNum(AlloSSeed)
+        AlloSIndex = 0
+        AlloProblemNo = AlloSPNum(AlloSIndex)
 
         AlloControlsInvisible()
         AlloStartBtn.Visible = True
@@ -115,13 +113,13 @@ Public Class Allocation
         AlloLogWriter()
         AlloLogCounterP = AlloLogCounter
 
-        Dim AlloProblemRecource As String
+        Dim AlloProblemResource As String
         Dim AlloProblemParameter() As String
-        AlloProblemRecource = Alloproblem(AlloProblemNo)
+        AlloProblemResource = Alloproblem(AlloProblemNo)
 
         ' Fields are separated by single spaces: 1 endowment, 2 red chance, 3 yellow chance, 4 red
         ' rate, 5 yellow rate. Field 0 is not read here.
-        AlloProblemParameter = AlloProblemRecource.Split(" "c)
+        AlloProblemParameter = AlloProblemResource.Split(" "c)
         Endow = AlloProblemParameter(1)
         AlloExRed = AlloProblemParameter(4)
         AlloExYellow = AlloProblemParameter(5)
@@ -159,14 +157,14 @@ Public Class Allocation
         YellowWidth = (x1 - x0) / (xs + 1) * ProbYellow * 10
 
         AlloInitiation()
-        AlloDisableEnalbe()
+        AlloDisableEnable()
 
         ' Five ticks of the 1000 ms AlloTimer give five seconds before Confirm can appear.
         AlloCountdown.Text = 5
         AlloTimer.Enabled = True
         AllocationConfirm.Enabled = False
         AllocationConfirm.Visible = False
-        AlloProbLeft.Text = (AlloTotalProblemNo - (AlloSSeed + 1)) & "/" & AlloTotalProblemNo
+        AlloProbLeft.Text = (AlloTotalProblemNo - (AlloSIndex + 1)) & "/" & AlloTotalProblemNo
     End Sub
 
     Private Sub AlloSlider_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlloSlider.Scroll
@@ -179,7 +177,7 @@ Public Class Allocation
         TokenAlloY.Text = "You have allocated " & AlloSlider.Value & " tokens to YELLOW"
         MoneyAlloR.Text = "That is £" & RedValue & " with chance " & ProbRed
         MoneyAlloY.Text = "That is £" & YellowValue & " with chance " & ProbYellow
-        AlloDisableEnalbe()
+        AlloDisableEnable()
         AlloDrawRed()
         AlloDrawYellow()
         AlloEnableConfirm()
@@ -199,7 +197,7 @@ Public Class Allocation
         TokenAlloY.Text = "You have allocated " & AlloSlider.Value & " tokens to YELLOW"
         MoneyAlloR.Text = "That is £" & RedValue & " with chance " & ProbRed
         MoneyAlloY.Text = "That is £" & YellowValue & " with chance " & ProbYellow
-        AlloDisableEnalbe()
+        AlloDisableEnable()
         AlloDrawRed()
         AlloDrawYellow()
         AlloEnableConfirm()
@@ -218,7 +216,7 @@ Public Class Allocation
         TokenAlloY.Text = "You have allocated " & AlloSlider.Value & " tokens to YELLOW"
         MoneyAlloR.Text = "That is £" & RedValue & " with chance " & ProbRed
         MoneyAlloY.Text = "That is £" & YellowValue & " with chance " & ProbYellow
-        AlloDisableEnalbe()
+        AlloDisableEnable()
         AlloDrawRed()
         AlloDrawYellow()
         AlloEnableConfirm()
@@ -237,7 +235,7 @@ Public Class Allocation
         TokenAlloY.Text = "You have allocated " & AlloSlider.Value & " tokens to YELLOW"
         MoneyAlloR.Text = "That is £" & RedValue & " with chance " & ProbRed
         MoneyAlloY.Text = "That is £" & YellowValue & " with chance " & ProbYellow
-        AlloDisableEnalbe()
+        AlloDisableEnable()
         AlloDrawRed()
         AlloDrawYellow()
         AlloEnableConfirm()
@@ -406,7 +404,7 @@ Public Class Allocation
         AlloEnableConfirm()
     End Sub
 
-    Private Sub AlloDisableEnalbe()
+    Private Sub AlloDisableEnable()
         Equal.Enabled = True
         AllR.Enabled = True
         AllY.Enabled = True
@@ -422,11 +420,11 @@ Public Class Allocation
 
     Private Sub AlloToNextProblem()
         AlloPanel.Refresh()
-        ' AlloSSeed is the position in the shuffled order, 0 to 80. After the last problem only
+        ' AlloSIndex is the position in the shuffled order, 0 to 80. After the last problem only
         ' the next-part button is shown.
-        If AlloSSeed < (AlloTotalProblemNo - 1) Then
-            AlloSSeed = AlloSSeed + 1
-            AlloProblemNo = AlloSPNum(AlloSSeed)
+        If AlloSIndex < (AlloTotalProblemNo - 1) Then
+            AlloSIndex = AlloSIndex + 1
+            AlloProblemNo = AlloSPNum(AlloSIndex)
             AlloControlsInvisible()
             AlloStartBtn.Visible = True
         Else
@@ -522,7 +520,7 @@ Public Class Allocation
     ''' once, so decrementing AlloPLeft keeps r inside the shrinking list without shortening the
     ''' loop; AlloPLeft ends at 0.
     ''' </summary>
-    Private Sub AlloSuffle()
+    Private Sub AlloShuffle()
         For i = 1 To AlloPLeft
             AlloOriPNum.Add(i)
         Next
@@ -631,7 +629,7 @@ Public Class Allocation
     ''' <summary>
     ''' AlloCode decides which form follows this part.
     ''' </summary>
-    Private Sub AlloEnterNextSession()
+    Private Sub AlloEnterNextSection()
         If Cover.AlloCode = 1 Then
             Cover.section2.Show()
         ElseIf Cover.AlloCode = 2 Then
@@ -644,7 +642,7 @@ Public Class Allocation
     End Sub
 
     Private Sub AlloNextSection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlloNextSection.Click
-        AlloEnterNextSession()
+        AlloEnterNextSection()
         ' The next form is shown before this one closes.
         Me.Close()
     End Sub

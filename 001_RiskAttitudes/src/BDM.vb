@@ -26,10 +26,10 @@ Public Class BDM
     Dim BDMResults As String, BDMClickLog As String, BDMLogCounter As Integer, BDMLogCounterP As Integer, BDMBtnCode As Integer
     Dim PCNo As String, Session As String, DateBox As String, MonthBox As String, YearBox As String
     ''' <summary>
-    ''' BDMSPNum holds problem numbers 1..54 in shuffled order, and BDMSSeed is the position in it.
+    ''' BDMSPNum holds problem numbers 1..54 in shuffled order, and BDMSIndex is the position in it.
     ''' BDMPLeft only counts down during the shuffle and ends at 0.
     ''' </summary>
-    Dim BDMTotalProblemNo As Integer, BDMOriPNum As New Collections.ArrayList, BDMSPNum() As Integer, BDMPLeft As Integer, BDMSSeed As Integer
+    Dim BDMTotalProblemNo As Integer, BDMOriPNum As New Collections.ArrayList, BDMSPNum() As Integer, BDMPLeft As Integer, BDMSIndex As Integer
     '-----------------------------------------------------------------------------BDM Procedures--
     Private Sub BDM_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Set before BDMInterface because every position there is a fraction of Width and Height.
@@ -56,18 +56,16 @@ Public Class BDM
         ' Opening without append empties any earlier file of the same name. A rerun with the same
         ' PC, session and date therefore replaces earlier results.
         Dim FileWrite = New System.IO.StreamWriter(BDMResults)
-        FileWrite.Dispose()
         FileWrite.Close()
         BDMClickLog = Application.StartupPath & "\" & PCNo & "-S" & Session & "-" & DateBox & "-" & MonthBox & "-" & YearBox & "-" & "BDMClickLog.txt"
         Dim FileWrite01 = New System.IO.StreamWriter(BDMClickLog)
-        FileWrite01.Dispose()
         FileWrite01.Close()
 
         BDMPLeft = BDMTotalProblemNo
         ' Run once only, because it consumes BDMPLeft and empties BDMOriPNum.
         BDMShuffle()
-        BDMSSeed = 0
-        BDMProblemNo = BDMSPNum(BDMSSeed)
+        BDMSIndex = 0
+        BDMProblemNo = BDMSPNum(BDMSIndex)
 
         BDMControlsInvisible()
         BDMStartBtn.Visible = True
@@ -113,7 +111,7 @@ Public Class BDM
         BDMTimer.Enabled = True
 
         ' The shown problem already counts as done, so the first problem reads 53/54.
-        BDMProbLeft.Text = CStr(BDMTotalProblemNo - (BDMSSeed + 1)) & "/" & CStr(BDMTotalProblemNo)
+        BDMProbLeft.Text = CStr(BDMTotalProblemNo - (BDMSIndex + 1)) & "/" & CStr(BDMTotalProblemNo)
 
         ' Each slider step is 0.1 money. For example, outcomes 2 and 8 give LargeChange 6 and
         ' Maximum 60, and Value 30 means a price of 5.0. The range becomes an Integer, so only a
@@ -139,14 +137,14 @@ Public Class BDM
         ' wipes it.
         BDMPanelR.Refresh()
 
-        If BDMSSeed < (BDMTotalProblemNo - 1) Then
-            BDMSSeed = BDMSSeed + 1
-            BDMProblemNo = BDMSPNum(BDMSSeed)
+        If BDMSIndex < (BDMTotalProblemNo - 1) Then
+            BDMSIndex = BDMSIndex + 1
+            BDMProblemNo = BDMSPNum(BDMSIndex)
             BDMStartBtn.Visible = True
         Else
             BDMLogTimer.Enabled = False
             BDMStartBtn.Visible = False
-            ' Code 4 opens Ending in BDMEnterNextSession, so the button reads Finish.
+            ' Code 4 opens Ending in BDMEnterNextSection, so the button reads Finish.
             If Cover.BDMCode = 4 Then
                 BDMNextSection.Text = "Finish"
             Else
@@ -418,7 +416,7 @@ Public Class BDM
         End If
         BDMDrawWhileScroll()
     End Sub
-    Private Sub BDMEnterNextSession()
+    Private Sub BDMEnterNextSection()
 
         ' Any other code opens nothing, and the click still closes this form.
         If Cover.BDMCode = 1 Then
@@ -432,7 +430,7 @@ Public Class BDM
         End If
     End Sub
     Private Sub BDMNextSection_Click(sender As System.Object, e As System.EventArgs) Handles BDMNextSection.Click
-        BDMEnterNextSession()
+        BDMEnterNextSection()
         Me.Close()
     End Sub
 End Class

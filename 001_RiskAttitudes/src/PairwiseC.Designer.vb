@@ -31,7 +31,7 @@ Partial Class PairwiseC
         Me.PCTimer = New System.Windows.Forms.Timer(Me.components)
         Me.PCLogTimer = New System.Windows.Forms.Timer(Me.components)
         Me.LeftCertaintyLabel = New System.Windows.Forms.Label()
-        Me.ChoiceRignt = New System.Windows.Forms.Button()
+        Me.ChoiceRight = New System.Windows.Forms.Button()
         Me.ChoiceLeft = New System.Windows.Forms.Button()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
@@ -116,16 +116,16 @@ Partial Class PairwiseC
         Me.LeftCertaintyLabel.TabIndex = 100
         Me.LeftCertaintyLabel.Text = "You will receive £10 for sure"
         '
-        'ChoiceRignt
+        'ChoiceRight
         '
-        Me.ChoiceRignt.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.ChoiceRignt.Font = New System.Drawing.Font("Microsoft Sans Serif", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChoiceRignt.Location = New System.Drawing.Point(1068, 622)
-        Me.ChoiceRignt.Name = "ChoiceRignt"
-        Me.ChoiceRignt.Size = New System.Drawing.Size(114, 93)
-        Me.ChoiceRignt.TabIndex = 95
-        Me.ChoiceRignt.Text = "Right"
-        Me.ChoiceRignt.UseVisualStyleBackColor = True
+        Me.ChoiceRight.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.ChoiceRight.Font = New System.Drawing.Font("Microsoft Sans Serif", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ChoiceRight.Location = New System.Drawing.Point(1068, 622)
+        Me.ChoiceRight.Name = "ChoiceRight"
+        Me.ChoiceRight.Size = New System.Drawing.Size(114, 93)
+        Me.ChoiceRight.TabIndex = 95
+        Me.ChoiceRight.Text = "Right"
+        Me.ChoiceRight.UseVisualStyleBackColor = True
         '
         'ChoiceLeft
         '
@@ -291,7 +291,7 @@ Partial Class PairwiseC
         Me.Controls.Add(Me.PCCountdownTag)
         Me.Controls.Add(Me.PCCountdown)
         Me.Controls.Add(Me.LeftCertaintyLabel)
-        Me.Controls.Add(Me.ChoiceRignt)
+        Me.Controls.Add(Me.ChoiceRight)
         Me.Controls.Add(Me.ChoiceLeft)
         Me.Controls.Add(Me.Label13)
         Me.Controls.Add(Me.Label12)
@@ -322,7 +322,7 @@ Partial Class PairwiseC
     Friend WithEvents PCTimer As System.Windows.Forms.Timer
     Friend WithEvents PCLogTimer As System.Windows.Forms.Timer
     Friend WithEvents LeftCertaintyLabel As System.Windows.Forms.Label
-    Friend WithEvents ChoiceRignt As System.Windows.Forms.Button
+    Friend WithEvents ChoiceRight As System.Windows.Forms.Button
     Friend WithEvents ChoiceLeft As System.Windows.Forms.Button
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label

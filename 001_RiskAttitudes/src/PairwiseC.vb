@@ -29,7 +29,7 @@ Public Class PairwiseC
 
     Dim PCOriPNum As New ArrayList
     Dim PCSPNum() As Integer
-    Dim PCPLeft, PCSSeed As Integer
+    Dim PCPLeft, PCSIndex As Integer
 
     Private Sub PairwiseC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Width = 1227
@@ -67,27 +67,25 @@ Public Class PairwiseC
         ' Opening without append creates or empties the file, so each load starts a fresh results
         ' file and PCWriter then appends. A rerun with the same participant, session and date
         ' overwrites the earlier file.
-        Dim PC1 As New System.IO.StreamWriter(PCResults)
+        Dim ResultsFile As New System.IO.StreamWriter(PCResults)
         ' Close the writer and underlying file.
-        PC1.Dispose()
-        PC1.Close()
+        ResultsFile.Close()
 
         ' Initialize the StreamWriter.
         PCClickLog = Application.StartupPath & "\" & PCNo & "-" & "S" & Session & "-" & DateBox & "-" & MonthBox & "-" & YearBox & "-PCClickLog.txt"
-        Dim CL1 As New System.IO.StreamWriter(PCClickLog)
+        Dim ClickLogFile As New System.IO.StreamWriter(PCClickLog)
         ' Close the writer and underlying file.
-        CL1.Dispose()
-        CL1.Close()
+        ClickLogFile.Close()
 
         ' PCShuffle counts PCPLeft down to 0, so it holds no count after this call.
         PCPLeft = PCTotalProblemNo
 
         PCShuffle()
 
-        PCSSeed = 0
-        ' PCSSeed is the position in the shuffled order (0 to 79); PCProblemNo is the file line
+        PCSIndex = 0
+        ' PCSIndex is the position in the shuffled order (0 to 79); PCProblemNo is the file line
         ' shown at that position.
-        PCProblemNo = PCSPNum(PCSSeed)
+        PCProblemNo = PCSPNum(PCSIndex)
 
         'Set Controls
         PCControlsInvisible()
@@ -120,12 +118,12 @@ Public Class PairwiseC
         ' With PCTimer at 1000 ms, the choice buttons stay disabled for 5 seconds; PCTimer_Tick
         ' enables them when the count reaches 0.
         ChoiceLeft.Enabled = False
-        ChoiceRignt.Enabled = False
+        ChoiceRight.Enabled = False
         PCCountdown.Text = 5
         PCTimer.Enabled = True
 
         ' Counts the problem on screen as done, e.g. the first shows 79/80 and the last 0/80.
-        PCProbLeft.Text = (PCTotalProblemNo - (PCSSeed + 1)) & "/" & PCTotalProblemNo
+        PCProbLeft.Text = (PCTotalProblemNo - (PCSIndex + 1)) & "/" & PCTotalProblemNo
     End Sub
 
     Private Sub ChoiceLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceLeft.Click
@@ -143,7 +141,7 @@ Public Class PairwiseC
         PCToNextProblem()
     End Sub
 
-    Private Sub ChoiceRignt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceRignt.Click
+    Private Sub ChoiceRignt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceRight.Click
         PCBtnCode = 2
         PCLogWriter()
         PCLogCounterP = PCLogCounter
@@ -240,10 +238,10 @@ Public Class PairwiseC
         ' Create Font object for drawing text.
         Dim myFont As New Font("Arial", 8)
 
-        ' Create SolidBrush object for filling rectangle and drawing text.
-        Dim myBrushYellow As Graphics = PCPanelL.CreateGraphics()
+        ' Create Graphics and SolidBrush objects for filling the bars.
+        Dim myBarGraphics As Graphics = PCPanelL.CreateGraphics()
         Dim myBrushRed As New SolidBrush(Color.Red)
-        Dim myBrushBlue As New SolidBrush(Color.Yellow)
+        Dim myBrushYellow As New SolidBrush(Color.Yellow)
 
         ' 10 horizontal ticks labelled 10 to 100 and 15 vertical units. For a 532 by 616 panel,
         ' x01 = 41, y11 = 34, x11 = 492 and y01 = 578, with the origin at (x01, y01).
@@ -295,7 +293,7 @@ Public Class PairwiseC
         YellowStartY = y11 + (y01 - y11) / (ys1 + 1) * (ys1 + 1 - LeftX)
         YellowWidth = (x11 - x01) / (xs1 + 1) * LeftProbX * 10
         YellowHeight = (y01 - y11) / (ys1 + 1) * LeftX - 1
-        myBrushYellow.FillRectangle(myBrushBlue, YellowStartX, YellowStartY, YellowWidth, YellowHeight)
+        myBarGraphics.FillRectangle(myBrushYellow, YellowStartX, YellowStartY, YellowWidth, YellowHeight)
 
         ' The second outcome's bar starts where the first ends, so the two widths add up to ten
         ' tick spacings.
@@ -303,14 +301,14 @@ Public Class PairwiseC
         RedStartY = y11 + (y01 - y11) / (ys1 + 1) * (ys1 + 1 - LeftY)
         RedWidth = (x11 - x01) / (xs1 + 1) * LeftProbY * 10
         RedHeight = (y01 - y11) / (ys1 + 1) * LeftY - 1
-        myBrushYellow.FillRectangle(myBrushRed, RedStartX, RedStartY, RedWidth, RedHeight)
+        myBarGraphics.FillRectangle(myBrushRed, RedStartX, RedStartY, RedWidth, RedHeight)
 
         myGraphics.Dispose()
         blackPen.Dispose()
         myFont.Dispose()
         myBrushRed.Dispose()
-        myBrushBlue.Dispose()
         myBrushYellow.Dispose()
+        myBarGraphics.Dispose()
     End Sub
 
     Private Sub PCDrawPanelR()
@@ -323,10 +321,10 @@ Public Class PairwiseC
         ' Create Font object for drawing text.
         Dim myFont As New Font("Arial", 8)
 
-        ' Create SolidBrush object for filling rectangle and drawing text.
-        Dim myBrushYellow As Graphics = PCPanelR.CreateGraphics()
-        Dim myBrushRedBlue As New SolidBrush(Color.Yellow)
-        Dim myBrushRedBlue2 As New SolidBrush(Color.Blue)
+        ' Create Graphics and SolidBrush objects for filling the bars.
+        Dim myBarGraphics As Graphics = PCPanelR.CreateGraphics()
+        Dim myBrushYellow As New SolidBrush(Color.Yellow)
+        Dim myBrushBlue As New SolidBrush(Color.Blue)
 
         xs2 = 10
         ys2 = 15
@@ -371,7 +369,7 @@ Public Class PairwiseC
         YellowStartY = y12 + (y02 - y12) / (ys2 + 1) * (ys2 + 1 - RightX)
         YellowWidth = (x12 - x02) / (xs2 + 1) * RightProbX * 10
         YellowHeight = (y02 - y12) / (ys2 + 1) * RightX - 1
-        myBrushYellow.FillRectangle(myBrushRedBlue, YellowStartX, YellowStartY, YellowWidth, YellowHeight)
+        myBarGraphics.FillRectangle(myBrushYellow, YellowStartX, YellowStartY, YellowWidth, YellowHeight)
 
         ' Positioned with the left panel's x01, y11 and scale, which match this panel only while
         ' both panels have the same size.
@@ -379,14 +377,14 @@ Public Class PairwiseC
         BlueStartY = y11 + (y01 - y11) / (ys1 + 1) * (ys1 + 1 - RightY)
         BlueWidth = (x11 - x01) / (xs1 + 1) * RightProbY * 10
         BlueHeight = (y01 - y11) / (ys1 + 1) * RightY - 1
-        myBrushYellow.FillRectangle(myBrushRedBlue2, BlueStartX, BlueStartY, BlueWidth, BlueHeight)
+        myBarGraphics.FillRectangle(myBrushBlue, BlueStartX, BlueStartY, BlueWidth, BlueHeight)
 
         myGraphics.Dispose()
         blackPen.Dispose()
         myFont.Dispose()
-        myBrushRedBlue.Dispose()
-        myBrushRedBlue2.Dispose()
         myBrushYellow.Dispose()
+        myBrushBlue.Dispose()
+        myBarGraphics.Dispose()
     End Sub
 
     ''' <summary>
@@ -425,9 +423,9 @@ Public Class PairwiseC
         ' clears them before the next problem.
         PCPanelL.Refresh()
         PCPanelR.Refresh()
-        If PCSSeed < (PCTotalProblemNo - 1) Then
-            PCSSeed = PCSSeed + 1
-            PCProblemNo = PCSPNum(PCSSeed)
+        If PCSIndex < (PCTotalProblemNo - 1) Then
+            PCSIndex = PCSIndex + 1
+            PCProblemNo = PCSPNum(PCSIndex)
             PCControlsInvisible()
             PCStartBtn.Visible = True
         Else
@@ -438,7 +436,7 @@ Public Class PairwiseC
             PCControlsInvisible()
             PCStartBtn.Visible = False
 
-            ' PCCode 4 leads to Ending in PCEnterNextSession, hence "Finish".
+            ' PCCode 4 leads to Ending in PCEnterNextSection, hence "Finish".
             If Cover.PCCode = 4 Then
                 PCNextSection.Text = "Finish"
 
@@ -472,7 +470,7 @@ Public Class PairwiseC
         PCProbLeft.Visible = False
 
         ChoiceLeft.Visible = False
-        ChoiceRignt.Visible = False
+        ChoiceRight.Visible = False
 
     End Sub
 
@@ -483,7 +481,7 @@ Public Class PairwiseC
         PCProbLeft.Visible = True
 
         ChoiceLeft.Visible = True
-        ChoiceRignt.Visible = True
+        ChoiceRight.Visible = True
 
     End Sub
 
@@ -585,11 +583,11 @@ Public Class PairwiseC
         ChoiceLeft.Top = Label7.Top + Label7.Height - ChoiceLeft.Height
         ChoiceLeft.Font = New Font("Miriam Transparent", CSng(Math.Sqrt(ChoiceLeft.Height * 5)), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
 
-        ChoiceRignt.Width = ChoiceLeft.Width
-        ChoiceRignt.Height = ChoiceLeft.Height
-        ChoiceRignt.Left = (Label13.Left - PCPanelR.Left - ChoiceRignt.Width) / 2 + PCPanelR.Left
-        ChoiceRignt.Top = Label13.Top + Label13.Height - ChoiceRignt.Height
-        ChoiceRignt.Font = ChoiceLeft.Font
+        ChoiceRight.Width = ChoiceLeft.Width
+        ChoiceRight.Height = ChoiceLeft.Height
+        ChoiceRight.Left = (Label13.Left - PCPanelR.Left - ChoiceRight.Width) / 2 + PCPanelR.Left
+        ChoiceRight.Top = Label13.Top + Label13.Height - ChoiceRight.Height
+        ChoiceRight.Font = ChoiceLeft.Font
 
         'Set PCNextSection
         PCNextSection.Left = PCStartBtn.Left
@@ -611,7 +609,7 @@ Public Class PairwiseC
         If PCCountdown.Text = 0 Then
             PCTimer.Enabled = False
             ChoiceLeft.Enabled = True
-            ChoiceRignt.Enabled = True
+            ChoiceRight.Enabled = True
             PCCountdown.Visible = False
             PCCountdownTag.Visible = False
         End If
@@ -621,7 +619,7 @@ Public Class PairwiseC
     ''' PCCode picks the next part: 1 to 3 open section2 to section4 of Cover, and 4 opens Ending;
     ''' any other value opens nothing before this form closes.
     ''' </summary>
-    Private Sub PCEnterNextSession()
+    Private Sub PCEnterNextSection()
         If Cover.PCCode = 1 Then
             Cover.section2.Show()
 
@@ -639,7 +637,7 @@ Public Class PairwiseC
     End Sub
 
     Private Sub PCNextSection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCNextSection.Click
-        PCEnterNextSession()
+        PCEnterNextSection()
 
         Me.Close()
 

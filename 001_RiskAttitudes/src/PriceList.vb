@@ -39,7 +39,7 @@ Public Class PriceList
     Dim PLOriPNum As New ArrayList
     Dim PLSPNum As Integer()
     Dim PLPLeft As Integer
-    Dim PLSSeed As Integer
+    Dim PLSIndex As Integer
     Dim PLStartbtn As New Button
     Private Sub PriceList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         PCNo = Cover.PCNoValue
@@ -69,12 +69,10 @@ Public Class PriceList
         ' Opening without append truncates the file, so a rerun with the same PC, session and date
         ' overwrites the earlier files.
         Dim WPLResults As New StreamWriter(PLResults)
-        WPLResults.Dispose()
         WPLResults.Close()
 
         PLClickLog = Application.StartupPath & "\" & PCNo & "-S" & Session & "-" & DateBox & "-" & MonthBox & "-" & YearBox & "-PLClickLog.txt"
         Dim WPLClickLog As New StreamWriter(PLClickLog)
-        WPLClickLog.Dispose()
         WPLClickLog.Close()
 
         PLStartbtn = New Button()
@@ -115,8 +113,8 @@ Public Class PriceList
         'Countdown
         PLPLeft = p
         PLShuffle()
-        PLSSeed = 0
-        l = PLSPNum(PLSSeed)
+        PLSIndex = 0
+        l = PLSPNum(PLSIndex)
 
         PLCountdownTag.Visible = False
         PLCountdown.Visible = False
@@ -189,7 +187,7 @@ Public Class PriceList
         PLProbLeftTag.Visible = True
         PLProbLeft.Visible = True
         ' The count excludes the problem being shown, so it reads 47/48 on the first one.
-        PLProbLeft.Text = CStr(p - (PLSSeed + 1)) & "/" & CStr(p)
+        PLProbLeft.Text = CStr(p - (PLSIndex + 1)) & "/" & CStr(p)
 
         ' The button is twice Confirm's width and shifted left by half of Confirm's width, so both
         ' buttons share a centre.
@@ -684,11 +682,11 @@ Public Class PriceList
             Me.Controls.Remove(PLPanels(i))
             PLPanels(i).Dispose()
         Next
-        ' PLSSeed is a zero-based position in PLSPNum, and l is the problem number at that
+        ' PLSIndex is a zero-based position in PLSPNum, and l is the problem number at that
         ' position.
-        If PLSSeed < p - 1 Then
-            PLSSeed = PLSSeed + 1
-            l = PLSPNum(PLSSeed)
+        If PLSIndex < p - 1 Then
+            PLSIndex = PLSIndex + 1
+            l = PLSPNum(PLSIndex)
             PLStartbtn.Visible = True
         Else
             PLLogTimer.Enabled = False
@@ -749,7 +747,7 @@ Public Class PriceList
 
         End If
     End Sub
-    Private Sub PLEnterNextSession()
+    Private Sub PLEnterNextSection()
         If Cover.PLCode = 1 Then
             Cover.section2.Show()
         ElseIf Cover.PLCode = 2 Then
@@ -761,7 +759,7 @@ Public Class PriceList
         End If
     End Sub
     Private Sub PLNextSection_Click(sender As Object, e As EventArgs) Handles PLNextSection.Click
-        PLEnterNextSession()
+        PLEnterNextSection()
         ' The next form is shown before this one closes.
         Me.Close()
     End Sub
