@@ -11,7 +11,7 @@ Public Class PriceList
     Dim MonthBox As String
     Dim YearBox As String
     Dim x0, y0, x1, y1, xs, ys, xms, xme, yms, yme As Integer
-    Dim PLPanelNameFile As String()
+    Dim PLPanelNameFields As String()
     Dim k, a As Integer
     Dim LotXL, LotYL, LotProbXL, LotProbYL, LotXR, LotYR, LotProbXR, LotProbYR As Single
     Dim PLPanels As Panel()
@@ -84,7 +84,7 @@ Public Class PriceList
         PLStartbtn.Left = (Me.Width - PLStartbtn.Width) / 2
         PLStartbtn.Top = Me.Height - 25 * (q / 2 + 1) + 20
         PLStartbtn.Text = "Start"
-        PLStartbtn.Font = New Font("Miriam Transparent", CType(Math.Sqrt(PLStartbtn.Height * 5), Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        PLStartbtn.Font = New Font("Miriam Transparent", Math.Sqrt(PLStartbtn.Height * 5), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         Me.Controls.Add(PLStartbtn)
         AddHandler PLStartbtn.Click, AddressOf PLStartbtn_Click
 
@@ -157,7 +157,7 @@ Public Class PriceList
         PLConfirm.Left = (Me.Width - PLConfirm.Width) / 2
         PLConfirm.Top = Me.Height - 25 * (q / 2 + 1) + 20
         PLConfirm.Text = "Confirm"
-        PLConfirm.Font = New Font("Miriam Transparent", CType(Math.Sqrt(PLConfirm.Height * 5), Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        PLConfirm.Font = New Font("Miriam Transparent", Math.Sqrt(PLConfirm.Height * 5), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         Me.Controls.Add(PLConfirm)
         AddHandler PLConfirm.Click, AddressOf PLConfirmClick
         PLConfirm.Enabled = False
@@ -199,8 +199,8 @@ Public Class PriceList
     End Sub
     Private Sub PLPanelsClick(sender As Object, e As EventArgs)
         ' Panel names are "PLPanel_" plus the panel number, so field 1 is the index into PLRecord.
-        PLPanelNameFile = CType(sender, Panel).Name.Split("_")
-        k = PLPanelNameFile(1)
+        PLPanelNameFields = CType(sender, Panel).Name.Split("_")
+        k = PLPanelNameFields(1)
         BtnCode = k
         PLLogWriter()
         PLLogCounterP = PLLogCounter
@@ -238,10 +238,9 @@ Public Class PriceList
         For j = 1 To 2 * q
             LeftCount = PLRecord(j) + LeftCount
         Next
-        ' Each decided row adds 1 + 0 and each open row adds -1 + -1, so the sum reaches 10 only
-        ' when all rows are decided; 10 is q's current value. Confirm also waits for the countdown
-        ' to reach 0.
-        If LeftCount = 10 And CDbl(PLCountdown.Text) = 0 Then
+        ' Each decided row adds 1 + 0 and each open row adds -1 + -1, so the sum reaches q only
+        ' when all rows are decided. Confirm also waits for the countdown to reach 0.
+        If LeftCount = q And CDbl(PLCountdown.Text) = 0 Then
             PLConfirm.Enabled = True
         Else
             PLConfirm.Enabled = False
@@ -249,8 +248,8 @@ Public Class PriceList
 
     End Sub
     Private Sub PLPanelsRegretClick(sender As Object, e As EventArgs)
-        PLPanelNameFile = CType(sender, Panel).Name.Split("_")
-        a = PLPanelNameFile(1)
+        PLPanelNameFields = CType(sender, Panel).Name.Split("_")
+        a = PLPanelNameFields(1)
         BtnCode = a
         PLLogWriter()
         PLLogCounterP = PLLogCounter
@@ -283,7 +282,7 @@ Public Class PriceList
         For j = 1 To 2 * q
             LeftCount = PLRecord(j) + LeftCount
         Next
-        If LeftCount = 10 And CDbl(PLCountdown.Text) = 0 Then
+        If LeftCount = q And CDbl(PLCountdown.Text) = 0 Then
             PLConfirm.Enabled = True
         Else
             PLConfirm.Enabled = False
@@ -370,20 +369,20 @@ Public Class PriceList
             G.DrawLine(PanelLine, x1, y0, x1 - 10, y0 + 5)
             For j = 1 To xs
                 G.DrawLine(PanelLine, x0 * (1 + j), y0, x0 * (1 + j), y0 + 3)
-                G.DrawString(CStr(j * 10), PanelFont, Brushes.Black, CType(x0 * (1 + j) - 5, Single), CType(y0 + 2, Single))
+                G.DrawString(CStr(j * 10), PanelFont, Brushes.Black, x0 * (1 + j) - 5, y0 + 2)
             Next
             For m = 1 To ys
                 G.DrawLine(PanelLine, x0, y1 * (ys + 2 - m), x0 - 3, y1 * (ys + 2 - m))
                 ' Two-digit labels are shifted 2 pixels further left.
                 If m >= 10 Then
-                    G.DrawString(CStr(m), PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 * (ys + 2 - m) - 5, Single))
+                    G.DrawString(CStr(m), PanelFont, Brushes.Black, x0 - 20, y1 * (ys + 2 - m) - 5)
                 Else
-                    G.DrawString(CStr(m), PanelFont, Brushes.Black, CType(x0 - 18, Single), CType(y1 * (ys + 2 - m) - 5, Single))
+                    G.DrawString(CStr(m), PanelFont, Brushes.Black, x0 - 18, y1 * (ys + 2 - m) - 5)
                 End If
             Next
-            G.DrawString(CStr(0), PanelFont, Brushes.Black, CType(x0 - 10, Single), CType(y0 + 2, Single))
-            G.DrawString("Money", PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 - 8, Single))
-            G.DrawString("Disk", PanelFont, Brushes.Black, CType(x1 - 5, Single), CType(y0 + 2, Single))
+            G.DrawString(CStr(0), PanelFont, Brushes.Black, x0 - 10, y0 + 2)
+            G.DrawString("Money", PanelFont, Brushes.Black, x0 - 20, y1 - 8)
+            G.DrawString("Disk", PanelFont, Brushes.Black, x1 - 5, y0 + 2)
             G.Dispose()
 
             If k <= q Then
@@ -485,19 +484,19 @@ Public Class PriceList
         G.DrawLine(PanelLine, x1, y0, x1 - 10, y0 + 5)
         For i As Integer = 1 To xs
             G.DrawLine(PanelLine, x0 * (1 + i), y0, x0 * (1 + i), y0 + 3)
-            G.DrawString(CStr(i * 10), PanelFont, Brushes.Black, CType(x0 * (1 + i) - 5, Single), CType(y0 + 2, Single))
+            G.DrawString(CStr(i * 10), PanelFont, Brushes.Black, x0 * (1 + i) - 5, y0 + 2)
         Next
         For j As Integer = 1 To ys
             G.DrawLine(PanelLine, x0, y1 * (ys + 2 - j), x0 - 3, y1 * (ys + 2 - j))
             If j >= 10 Then
-                G.DrawString(CStr(j), PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 * (ys + 2 - j) - 5, Single))
+                G.DrawString(CStr(j), PanelFont, Brushes.Black, x0 - 20, y1 * (ys + 2 - j) - 5)
             Else
-                G.DrawString(CStr(j), PanelFont, Brushes.Black, CType(x0 - 18, Single), CType(y1 * (ys + 2 - j) - 5, Single))
+                G.DrawString(CStr(j), PanelFont, Brushes.Black, x0 - 18, y1 * (ys + 2 - j) - 5)
             End If
         Next
-        G.DrawString(CStr(0), PanelFont, Brushes.Black, CType(x0 - 10, Single), CType(y0 + 2, Single))
-        G.DrawString("Money", PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 - 8, Single))
-        G.DrawString("Disk", PanelFont, Brushes.Black, CType(x1 - 5, Single), CType(y0 + 2, Single))
+        G.DrawString(CStr(0), PanelFont, Brushes.Black, x0 - 10, y0 + 2)
+        G.DrawString("Money", PanelFont, Brushes.Black, x0 - 20, y1 - 8)
+        G.DrawString("Disk", PanelFont, Brushes.Black, x1 - 5, y0 + 2)
         G.Dispose()
         PanelLine.Dispose()
         PanelFont.Dispose()
@@ -587,19 +586,19 @@ Public Class PriceList
         G.DrawLine(PanelLine, x1, y0, x1 - 10, y0 + 5)
         For i As Integer = 1 To xs
             G.DrawLine(PanelLine, x0 * (1 + i), y0, x0 * (1 + i), y0 + 3)
-            G.DrawString(CStr(i * 10), PanelFont, Brushes.Black, CType(x0 * (1 + i) - 5, Single), CType(y0 + 2, Single))
+            G.DrawString(CStr(i * 10), PanelFont, Brushes.Black, x0 * (1 + i) - 5, y0 + 2)
         Next
         For j As Integer = 1 To ys
             G.DrawLine(PanelLine, x0, y1 * (ys + 2 - j), x0 - 3, y1 * (ys + 2 - j))
             If j >= 10 Then
-                G.DrawString(CStr(j), PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 * (ys + 2 - j) - 5, Single))
+                G.DrawString(CStr(j), PanelFont, Brushes.Black, x0 - 20, y1 * (ys + 2 - j) - 5)
             Else
-                G.DrawString(CStr(j), PanelFont, Brushes.Black, CType(x0 - 18, Single), CType(y1 * (ys + 2 - j) - 5, Single))
+                G.DrawString(CStr(j), PanelFont, Brushes.Black, x0 - 18, y1 * (ys + 2 - j) - 5)
             End If
         Next
-        G.DrawString(CStr(0), PanelFont, Brushes.Black, CType(x0 - 10, Single), CType(y0 + 2, Single))
-        G.DrawString("Money", PanelFont, Brushes.Black, CType(x0 - 20, Single), CType(y1 - 8, Single))
-        G.DrawString("Disk", PanelFont, Brushes.Black, CType(x1 - 5, Single), CType(y0 + 2, Single))
+        G.DrawString(CStr(0), PanelFont, Brushes.Black, x0 - 10, y0 + 2)
+        G.DrawString("Money", PanelFont, Brushes.Black, x0 - 20, y1 - 8)
+        G.DrawString("Disk", PanelFont, Brushes.Black, x1 - 5, y0 + 2)
         G.Dispose()
         PanelLine.Dispose()
         PanelFont.Dispose()
@@ -713,9 +712,9 @@ Public Class PriceList
 
         ReDim PLSPNum(PLPLeft - 1)
         For j As Integer = 0 To PLPLeft - 1
-            Dim tempi As Integer = CType(Int(Rnd() * PLPLeft), Integer)
-            PLSPNum(j) = PLOriPNum(tempi)
-            PLOriPNum.Remove(PLOriPNum(tempi))
+            Dim RndIndex As Integer = Int(Rnd() * PLPLeft)
+            PLSPNum(j) = PLOriPNum(RndIndex)
+            PLOriPNum.Remove(PLOriPNum(RndIndex))
             PLPLeft = PLPLeft - 1
         Next
 
@@ -741,7 +740,7 @@ Public Class PriceList
                 LeftCount = PLRecord(j) + LeftCount
             Next
             ' Rows decided during the countdown enable Confirm as soon as the countdown ends.
-            If LeftCount = 10 Then
+            If LeftCount = q Then
                 PLConfirm.Enabled = True
             End If
 

@@ -45,8 +45,7 @@ Public Class PLPlayOut
         PCNoV = PlayOutCover.PCNoBox.Text
         CodeV = PlayOutCover.CodeBox.Text
         PLInterface()
-        ' q must be even, because the grid puts q / 2 rows in each column. The selection loop in
-        ' PLDrawBtn_Click also assumes q = 10.
+        ' q must be even, because the grid puts q / 2 rows in each column.
         q = 10
     End Sub
 
@@ -68,18 +67,18 @@ Public Class PLPlayOut
             MsgBox("No result for this problem.")
             Exit Sub
         End If
-        ' Field 0 is the problem number. Fields 1 to 10 are the left-hand choices, 1 for selected
+        ' Field 0 is the problem number. Fields 1 to q are the left-hand choices, 1 for selected
         ' and 0 for not.
         Dim PLSelect() As String = PLResultsRearrange(l).Split(" "c)
         ReDim PLSelectCode(2 * q)
-        For i = 1 To 10
+        For i = 1 To q
             PLSelectCode(i) = PLSelect(i)
             ' The right option of each pair gets the opposite code, so one chart per pair is drawn
             ' in colour. Any other value leaves the right code unset.
             If PLSelect(i) = 0 Then
-                PLSelectCode(i + 10) = 1
+                PLSelectCode(i + q) = 1
             ElseIf PLSelect(i) = 1 Then
-                PLSelectCode(i + 10) = 0
+                PLSelectCode(i + q) = 0
             End If
         Next
         DrawMiddleLine()
@@ -418,14 +417,11 @@ Public Class PLPlayOut
         End If
     End Sub
 
-    Private Sub PLDrawScales()
-    End Sub
-
     Private Sub PLDrawPayoffLine()
         Dim g As Graphics = PLPanels(1).CreateGraphics()
-        Dim PLPen3 As New Pen(Color.Gray, 3)
-        Dim PLFont2 As New Font("Arial", 10, FontStyle.Bold)
-        PLPen3.DashStyle = Drawing2D.DashStyle.Solid
+        Dim PLPen As New Pen(Color.Gray, 3)
+        Dim PLFont As New Font("Arial", 10, FontStyle.Bold)
+        PLPen.DashStyle = Drawing2D.DashStyle.Solid
         xa = x0
         ya = y0 - (y0 - y1) / (ys + 1) * Payoff + 1 '+1为了让线条不盖住爆炸那格的条纹
         ' One x0 step stands for 10 percent, so a random number of 37 lands 3.7 steps right of the
@@ -434,13 +430,13 @@ Public Class PLPlayOut
         yb = ya
         xc = xb
         yc = y0
-        g.DrawLine(PLPen3, xa, ya, xb, yb)
-        g.DrawLine(PLPen3, xb, yb, xc, yc)
-        g.DrawString(CStr(Payoff), PLFont2, Brushes.Red, xa - 40, ya)
-        g.DrawString(PLStateBox.Text, PLFont2, Brushes.Red, xc, yc + 10)
+        g.DrawLine(PLPen, xa, ya, xb, yb)
+        g.DrawLine(PLPen, xb, yb, xc, yc)
+        g.DrawString(CStr(Payoff), PLFont, Brushes.Red, xa - 40, ya)
+        g.DrawString(PLStateBox.Text, PLFont, Brushes.Red, xc, yc + 10)
         g.Dispose()
-        PLPen3.Dispose()
-        PLFont2.Dispose()
+        PLPen.Dispose()
+        PLFont.Dispose()
     End Sub
 
     Private Sub PLDrawRedL()
@@ -593,8 +589,8 @@ Public Class PLPlayOut
         PLPanel.Top = Me.Height / 8
         ' PLPanel takes five sixths of the width to the right of its left edge and two thirds of
         ' the form height.
-        PLPanel.Width = (Me.Width - PLPanel.Left) * 0.8333333333333334
-        PLPanel.Height = Me.Height * 0.6666666666666666
+        PLPanel.Width = (Me.Width - PLPanel.Left) * (5 / 6)
+        PLPanel.Height = Me.Height * (2 / 3)
         PLPanel.BackColor = Color.WhiteSmoke
         PLCloseBtn.Width = Me.Width / 9
         PLCloseBtn.Height = Me.Height / 11
