@@ -17,7 +17,7 @@ Public Class BDM
     Dim DisguiseBStartX As Single, DisguiseBStartY As Single, DisguiseBWidth As Single, DisguiseBHeight As Single
     Dim SellValue As Decimal, SellValueMin As Decimal, SellValueMax As Decimal, SellPrice As Single
     '-----------------------------------------------------------------------------BDM Variables--
-    Dim s() As Single
+    Dim SellPrices() As Single
     Dim k As Integer, BDMProblemNo As Integer, BDMProblem() As String, BDMP() As String
     ''' <summary>
     ''' BDMLogCounter counts BDMLogTimer ticks and is never reset. BDMLogCounterP holds its value at
@@ -45,7 +45,7 @@ Public Class BDM
         Randomize(PCNo)
         BDMTotalProblemNo = 54
         ' Indexed by problem number 1..54, so element 0 stays unused.
-        ReDim s(BDMTotalProblemNo)
+        ReDim SellPrices(BDMTotalProblemNo)
         BDMLogCounter = 0
         BDMLogCounterP = 0
 
@@ -58,8 +58,8 @@ Public Class BDM
         Dim FileWrite = New System.IO.StreamWriter(BDMResults)
         FileWrite.Close()
         BDMClickLog = Application.StartupPath & "\" & PCNo & "-S" & Session & "-" & DateBox & "-" & MonthBox & "-" & YearBox & "-" & "BDMClickLog.txt"
-        Dim FileWrite01 = New System.IO.StreamWriter(BDMClickLog)
-        FileWrite01.Close()
+        Dim LogFileWrite = New System.IO.StreamWriter(BDMClickLog)
+        LogFileWrite.Close()
 
         BDMPLeft = BDMTotalProblemNo
         ' Run once only, because it consumes BDMPLeft and empties BDMOriPNum.
@@ -92,11 +92,11 @@ Public Class BDM
         ' The y axis gets one tick per money unit up to LotY, rounded.
         k = CInt(BDMP(3))
         If LotX <= LotY Then
-            SellValueMin = CSng(LotX)
-            SellValueMax = CSng(LotY)
+            SellValueMin = LotX
+            SellValueMax = LotY
         Else
-            SellValueMin = CSng(LotY)
-            SellValueMax = CSng(LotX)
+            SellValueMin = LotY
+            SellValueMax = LotX
         End If
         ' Confirming without moving the slider records this lower outcome.
         SellValue = SellValueMin
@@ -129,7 +129,7 @@ Public Class BDM
 
         SellPrice = CSng(SellValue)
         ' Stored by problem number, not by shuffled position.
-        s(BDMProblemNo) = SellPrice
+        SellPrices(BDMProblemNo) = SellPrice
 
         BDMWriter()
 
@@ -283,10 +283,10 @@ Public Class BDM
         FileWrite.Close()
     End Sub
     Private Sub BDMLogWriter()
-        Dim FileWrite01 = New System.IO.StreamWriter(BDMClickLog, True)
+        Dim LogFileWrite = New System.IO.StreamWriter(BDMClickLog, True)
         ' Each line holds the button code, the total ticks and the ticks since the previous click.
-        FileWrite01.WriteLine(BDMBtnCode & " " & CStr(BDMLogCounter) & " " & CStr(BDMLogCounter - BDMLogCounterP))
-        FileWrite01.Close()
+        LogFileWrite.WriteLine(BDMBtnCode & " " & CStr(BDMLogCounter) & " " & CStr(BDMLogCounter - BDMLogCounterP))
+        LogFileWrite.Close()
     End Sub
     Private Sub BDMControlsInvisible()
         BDMMinusLabel.Visible = False

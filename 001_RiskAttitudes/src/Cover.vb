@@ -114,11 +114,6 @@ Public Class Cover
         'Cover | Section 1 | Section 2 | Section 3 | Section 4
         'Cover | Allocation | BDM | PC | PL
         ' 1 ~ 6 Allocation First "Cover | Allocation | BDM | PC | PL"
-        Dim section(4) As Form
-        section(1) = Allocation
-        section(2) = BDM
-        section(3) = PairwiseC
-        section(4) = PriceList
         ' CoverNext_Click lets only numbers up to 24 through. A value of 0 or below follows
         ' computer 2's order.
         If CDbl(PCNoValue) <= 6 Then

@@ -187,8 +187,8 @@ Public Class PairwiseC
             Label6.Visible = True
             Label7.Visible = True
             LeftCertaintyLabel.Visible = False
-            Label4.Text = "receive" + " " + "£" + CStr(LeftX) + " with chance " + CStr(LeftProbX)
-            Label7.Text = "receive" + " " + "£" + CStr(LeftY) + " with chance " + CStr(LeftProbY)
+            Label4.Text = "receive £" + CStr(LeftX) + " with chance " + CStr(LeftProbX)
+            Label7.Text = "receive £" + CStr(LeftY) + " with chance " + CStr(LeftProbY)
         Else
             Label3.Visible = False
             Label4.Visible = False
@@ -196,9 +196,9 @@ Public Class PairwiseC
             Label7.Visible = False
             LeftCertaintyLabel.Visible = True
             If LeftProbX = 1 Then
-                LeftCertaintyLabel.Text = "You will receive " + "£" + CStr(LeftX) + " for sure"
+                LeftCertaintyLabel.Text = "You will receive £" + CStr(LeftX) + " for sure"
             ElseIf LeftProbY = 1 Then
-                LeftCertaintyLabel.Text = "You will receive " + "£" + CStr(LeftY) + " for sure"
+                LeftCertaintyLabel.Text = "You will receive £" + CStr(LeftY) + " for sure"
             End If
         End If
 
@@ -208,8 +208,8 @@ Public Class PairwiseC
             Label12.Visible = True
             Label13.Visible = True
             RightCertaintyLabel.Visible = False
-            Label10.Text = "receive" + " " + "£" + CStr(RightX) + " with chance " + CStr(RightProbX)
-            Label13.Text = "receive" + " " + "£" + CStr(RightY) + " with chance " + CStr(RightProbY)
+            Label10.Text = "receive £" + CStr(RightX) + " with chance " + CStr(RightProbX)
+            Label13.Text = "receive £" + CStr(RightY) + " with chance " + CStr(RightProbY)
         Else
             Label9.Visible = False
             Label10.Visible = False
@@ -217,9 +217,9 @@ Public Class PairwiseC
             Label13.Visible = False
             RightCertaintyLabel.Visible = True
             If RightProbX = 1 Then
-                RightCertaintyLabel.Text = "You will receive " + "£" + CStr(RightX) + " for sure"
+                RightCertaintyLabel.Text = "You will receive £" + CStr(RightX) + " for sure"
             ElseIf RightProbY = 1 Then
-                RightCertaintyLabel.Text = "You will receive " + "£" + CStr(RightY) + " for sure"
+                RightCertaintyLabel.Text = "You will receive £" + CStr(RightY) + " for sure"
             End If
         End If
 
@@ -512,15 +512,15 @@ Public Class PairwiseC
     ''' </summary>
     Private Sub PCInterface()
         'Set Size of PCPanelL
-        PCPanelL.Width = Me.Width * 0.43333333333333335
+        PCPanelL.Width = Me.Width * (13 / 30)
         PCPanelL.Height = Me.Height * 0.6
-        PCPanelL.Left = Me.Width * 0.03333333333333333
+        PCPanelL.Left = Me.Width * (1 / 30)
         PCPanelL.Top = Me.Height * 0.1
 
         'Set Size of PCPanelR
-        PCPanelR.Width = Me.Width * 0.43333333333333335
+        PCPanelR.Width = Me.Width * (13 / 30)
         PCPanelR.Height = Me.Height * 0.6
-        PCPanelR.Left = Me.Width * 0.03333333333333333 + Me.Width * 0.5
+        PCPanelR.Left = Me.Width * (1 / 30) + Me.Width * 0.5
         PCPanelR.Top = Me.Height * 0.1
 
         'Set Position of Labels

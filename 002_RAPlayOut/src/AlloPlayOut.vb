@@ -62,7 +62,7 @@ Public Class AlloPlayOut
 
         ' Fields are split on single spaces. Field 2 is the red amount, field 4 the yellow amount
         ' and field 5 red's probability, so a doubled space shifts them.
-        Dim ResultChar() As String = ResultLine.Split(CChar(" "))
+        Dim ResultChar() As String = ResultLine.Split(" "c)
         RedValue = ResultChar(2)
         YellowValue = ResultChar(4)
         ProbRed = ResultChar(5)
@@ -122,8 +122,8 @@ Public Class AlloPlayOut
         ' overwrites an earlier one, and a number above 81 throws here.
         ReDim AlloResultsRearrange(0 To 81)
         For i = 0 To UBound(AlloResultsSum)
-            Dim line() As String = AlloResultsSum(i).Split(CChar(" "))
-            Dim linenumberstr As String = line(0), linenumber As Integer = linenumberstr
+            Dim line() As String = AlloResultsSum(i).Split(" "c)
+            Dim linenumber As Integer = line(0)
             AlloResultsRearrange(linenumber) = AlloResultsSum(i)
         Next
     End Sub
@@ -263,8 +263,8 @@ Public Class AlloPlayOut
 
         AlloPanel.Left = Label1.Left + Label1.Width * 2
         AlloPanel.Top = Me.Height / 8
-        AlloPanel.Width = (Me.Width - AlloPanel.Left) * 0.8333333333333334
-        AlloPanel.Height = Me.Height * 0.6666666666666666
+        AlloPanel.Width = (Me.Width - AlloPanel.Left) * (5 / 6)
+        AlloPanel.Height = Me.Height * (2 / 3)
         AlloPanel.BackColor = System.Drawing.Color.WhiteSmoke
 
         AlloCloseBtn.Width = Me.Width / 9

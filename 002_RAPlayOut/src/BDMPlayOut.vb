@@ -149,7 +149,7 @@ Public Class BDMPlayOut
         Dim k As Integer
         For k = 1 To xs
             g.DrawLine(pn, x0 * (1 + k), y0, x0 * (1 + k), y0 + 3)
-            g.DrawString(k * 10, fn, Brushes.Black, CSng(x0 * (1 + k) - 5), CSng(y0 + 5))
+            g.DrawString(k * 10, fn, Brushes.Black, x0 * (1 + k) - 5, y0 + 5)
         Next
         Dim m As Single
         ' Money ticks stop at LotY. With ys of 15, a value above 16 would land above the top of
@@ -158,17 +158,17 @@ Public Class BDMPlayOut
             g.DrawLine(pn, x0, y1 * (ys + 2 - m), x0 - 3, y1 * (ys + 2 - m))
 
             If m >= 10 Then
-                g.DrawString(m, fn, Brushes.Black, CSng(x0 - 25), y1 * (ys + 2 - m) - 5)
+                g.DrawString(m, fn, Brushes.Black, x0 - 25, y1 * (ys + 2 - m) - 5)
             Else
-                g.DrawString(m, fn, Brushes.Black, CSng(x0 - 18), y1 * (ys + 2 - m) - 5)
+                g.DrawString(m, fn, Brushes.Black, x0 - 18, y1 * (ys + 2 - m) - 5)
             End If
 
         Next
 
-        g.DrawString(0, fn, Brushes.Black, CSng(x0 - 10), CSng(y0 + 5))
+        g.DrawString(0, fn, Brushes.Black, x0 - 10, y0 + 5)
 
-        g.DrawString("Money", fn, Brushes.Black, CSng(x0 - 20), CSng(y1 - 20))
-        g.DrawString("Disk", fn, Brushes.Black, CSng(x1 - 15), CSng(y0 + 10))
+        g.DrawString("Money", fn, Brushes.Black, x0 - 20, y1 - 20)
+        g.DrawString("Disk", fn, Brushes.Black, x1 - 15, y0 + 10)
 
         g.Dispose()
         pn.Dispose()
@@ -195,7 +195,7 @@ Public Class BDMPlayOut
 
         g.FillRectangle(rd, RedStartX, RedStartY, RedWidth, RedHeight)
 
-        px0 = New Point(CInt(x0 + RedWidth + 1), CInt(y1 + (y0 - y1) / (ys + 1) * (ys + 1 - CDec(SellValue))))
+        px0 = New Point(CInt(x0 + RedWidth + 1), CInt(y1 + (y0 - y1) / (ys + 1) * (ys + 1 - SellValue)))
         px1 = New Point(CInt(x0 + RedWidth + 1 + (x1 - x0) / (xs + 1) * CDbl(NLotProbZ) * 10), CInt(y1 + (y0 - y1) / (ys + 1) * (ys + 1 - LotY)))
         pm0 = New Point(CInt(x0 + RedWidth + 1), y0 - 1)
         pm1 = New Point(CInt(x0 + RedWidth + 1 + (x1 - x0) / (xs + 1) * CDbl(NLotProbZ) * 10), y0 - 1)
@@ -238,8 +238,8 @@ Public Class BDMPlayOut
 
         g.DrawLine(pn, xa, ya, xb, yb)
         g.DrawLine(pn, xb, yb, xc, yc)
-        g.DrawString(Payoff, fn, Brushes.Red, CSng(xa - 40), CSng(ya))
-        g.DrawString(BDMStateBox.Text, fn, Brushes.Red, CSng(xc), CSng(yc + 10))
+        g.DrawString(Payoff, fn, Brushes.Red, xa - 40, ya)
+        g.DrawString(BDMStateBox.Text, fn, Brushes.Red, xc, yc + 10)
         g.Dispose()
         pn.Dispose()
         fn.Dispose()

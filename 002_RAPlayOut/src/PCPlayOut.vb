@@ -63,8 +63,8 @@ Public Class PCPlayOut
         PCDrawPanel()
         ' (x1 - x0) / (1 + xs) is the pixel width of one 10% tick. For a 390 px panel, x0 = 30 and
         ' x1 = 360, so a tick is 30 px, and ProbX 0.4 gives a bar 120 px wide.
-        LotXWidth = ((x1 - x0) / (1 + xs)) * Convert.ToDouble(ProbX) * 10
-        LotYWidth = ((x1 - x0) / (1 + xs)) * Convert.ToDouble(ProbY) * 10
+        LotXWidth = ((x1 - x0) / (1 + xs)) * ProbX * 10
+        LotYWidth = ((x1 - x0) / (1 + xs)) * ProbY * 10
 
         ' A colour other than 1 or 2 draws no second bar.
         If ColourFactor = 1 Then
@@ -162,66 +162,66 @@ Public Class PCPlayOut
     End Sub
     Private Sub PCDrawYellow()
         Dim g As Graphics = PCPanel.CreateGraphics
-        Dim brush01 As SolidBrush = New SolidBrush(Color.Yellow)
+        Dim yellowBrush As SolidBrush = New SolidBrush(Color.Yellow)
 
         LotXStartX = Me.x0 + 1
         ' The top of the bar is y0 - LotX * y1. The height has 1 taken off so the fill stops just
         ' above the axis line.
         LotXStartY = Me.y1 + ((Me.y0 - Me.y1) / (Me.ys + 1)) * (Me.ys + 1 - Me.LotX)
         LotXHeight = ((Me.y0 - Me.y1) / (Me.ys + 1)) * Me.LotX - 1
-        g.FillRectangle(brush01, LotXStartX, LotXStartY, LotXWidth, LotXHeight)
+        g.FillRectangle(yellowBrush, LotXStartX, LotXStartY, LotXWidth, LotXHeight)
 
         g.Dispose()
-        brush01.Dispose()
+        yellowBrush.Dispose()
     End Sub
     Private Sub PCDrawRed()
         Dim g As Graphics = PCPanel.CreateGraphics
-        Dim brush02 As SolidBrush = New SolidBrush(Color.Red)
+        Dim redBrush As SolidBrush = New SolidBrush(Color.Red)
 
         ' This starts where the yellow bar ends, so the two bars sit side by side.
         LotYStartX = Me.x0 + LotXWidth
         LotYStartY = Me.y1 + ((Me.y0 - Me.y1) / (Me.ys + 1)) * (Me.ys + 1 - Me.LotY)
         LotYHeight = ((Me.y0 - Me.y1) / (Me.ys + 1)) * Me.LotY - 1
-        g.FillRectangle(brush02, LotYStartX, LotYStartY, LotYWidth, LotYHeight)
+        g.FillRectangle(redBrush, LotYStartX, LotYStartY, LotYWidth, LotYHeight)
 
         g.Dispose()
-        brush02.Dispose()
+        redBrush.Dispose()
     End Sub
     Private Sub PCDrawBlue()
         Dim g As Graphics = PCPanel.CreateGraphics
-        Dim Brush02 As SolidBrush = New SolidBrush(Color.Blue)
+        Dim blueBrush As SolidBrush = New SolidBrush(Color.Blue)
 
         LotYStartX = x0 + LotXWidth
         LotYStartY = y1 + ((y0 - y1) / (ys + 1)) * (ys + 1 - LotY)
         LotYHeight = ((y0 - y1) / (ys + 1)) * LotY - 1
-        g.FillRectangle(Brush02, LotYStartX, LotYStartY, LotYWidth, LotYHeight)
+        g.FillRectangle(blueBrush, LotYStartX, LotYStartY, LotYWidth, LotYHeight)
 
         g.Dispose()
-        Brush02.Dispose()
+        blueBrush.Dispose()
     End Sub
 
     Private Sub PCDrawPayoffLine()
         Dim g As Graphics = PCPanel.CreateGraphics
-        Dim pen01 As Pen = New Pen(Color.Gray, 3)
+        Dim payoffPen As Pen = New Pen(Color.Gray, 3)
         Dim labelFont As Font = New Font("Arial", 10, FontStyle.Bold)
 
-        pen01.DashStyle = Drawing2D.DashStyle.Solid
+        payoffPen.DashStyle = Drawing2D.DashStyle.Solid
 
         xa = x0
         ' Uses the same scales as the bars: the payoff in pounds up, and the random number in
         ' ticks across.
-        ya = y0 - ((y0 - y1) / (ys + 1)) * Convert.ToDouble(Payoff) + 1
-        xb = xa + ((x1 - x0) / (xs + 1)) * (Convert.ToDouble(RealState)) * 10
+        ya = y0 - ((y0 - y1) / (ys + 1)) * Payoff + 1
+        xb = xa + ((x1 - x0) / (xs + 1)) * RealState * 10
         yb = ya
         xc = xb
         yc = y0
 
-        g.DrawLine(pen01, xa, ya, xb, yb)
-        g.DrawLine(pen01, xb, yb, xc, yc)
+        g.DrawLine(payoffPen, xa, ya, xb, yb)
+        g.DrawLine(payoffPen, xb, yb, xc, yc)
         g.DrawString(Payoff, labelFont, Brushes.Red, xa - 40, ya)
         g.DrawString(PCStateBox.Text, labelFont, Brushes.Red, xc, yc + 10)
         g.Dispose()
-        pen01.Dispose()
+        payoffPen.Dispose()
         labelFont.Dispose()
     End Sub
 
