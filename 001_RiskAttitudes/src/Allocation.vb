@@ -29,7 +29,7 @@ Public Class Allocation
     Dim RedValue As Decimal
     Dim YellowValue As Decimal
     Dim AlloProblemNo As Integer
-    Dim Alloproblem() As String
+    Dim AlloProblem() As String
     Dim AlloTotalProblemNo As Integer
     Dim AlloResults As String
     Dim AlloClickLog As String
@@ -73,7 +73,7 @@ Public Class Allocation
 
         Dim ParameterText As String
         ParameterText = Application.StartupPath & "\AllocationParameters.txt"
-        Alloproblem = IO.File.ReadAllLines(ParameterText)
+        AlloProblem = IO.File.ReadAllLines(ParameterText)
 
         AlloResults = Application.StartupPath & "\" & PCNo & "-S" & Session & "-" & DateBox & "-" & MonthBox & "-" & YearBox & "-Allo.txt"
         ' Opening without append creates or empties the file, so each load starts with empty
@@ -115,7 +115,7 @@ Public Class Allocation
 
         Dim AlloProblemResource As String
         Dim AlloProblemParameter() As String
-        AlloProblemResource = Alloproblem(AlloProblemNo)
+        AlloProblemResource = AlloProblem(AlloProblemNo)
 
         ' Fields are separated by single spaces: 1 endowment, 2 red chance, 3 yellow chance, 4 red
         ' rate, 5 yellow rate. Field 0 is not read here.
@@ -271,8 +271,8 @@ Public Class Allocation
 
         ' The y axis runs up from (x0, y0) to y1 and the x axis runs right to x1, each with an
         ' arrowhead.
-        dc.DrawLine(MyPen, CInt(x0), CInt(y0), x0, y1)
-        dc.DrawLine(MyPen, CInt(x0), CInt(y0), x1, y0)
+        dc.DrawLine(MyPen, x0, y0, x0, y1)
+        dc.DrawLine(MyPen, x0, y0, x1, y0)
 
         dc.DrawLine(MyPen, x0, y1, x0 - 5, y1 + 10)
         dc.DrawLine(MyPen, x0, y1, x0 + 5, y1 + 10)
@@ -282,9 +282,9 @@ Public Class Allocation
 
 
         For i = 1 To xs
-            dc.DrawLine(MyPen, x0 * (1 + i), CInt(y0), x0 * (1 + i), y0 + 3)
+            dc.DrawLine(MyPen, x0 * (1 + i), y0, x0 * (1 + i), y0 + 3)
             ' The x ticks are labelled 10 to 100 and match the bar width of chance * 10 ticks.
-            dc.DrawString((i * 10), MyFont, Brushes.Black, CInt(x0 * (1 + i) - 5), CInt(y0 + 5))
+            dc.DrawString((i * 10), MyFont, Brushes.Black, x0 * (1 + i) - 5, y0 + 5)
         Next
 
         ' One y tick is drawn per pound up to the largest possible payout. The tick for k pounds
@@ -300,11 +300,11 @@ Public Class Allocation
             End If
         Next
 
-        dc.DrawString(0, MyFont, Brushes.Black, CInt(x0 - 10), CInt(y0 + 5))
+        dc.DrawString(0, MyFont, Brushes.Black, x0 - 10, y0 + 5)
 
-        dc.DrawString("Money", MyFont, Brushes.Black, CInt(x0 - 20), CInt(y1 - 16))
+        dc.DrawString("Money", MyFont, Brushes.Black, x0 - 20, y1 - 16)
 
-        dc.DrawString("Disk", MyFont, Brushes.Black, CInt(x1 - 15), CInt(y0 + 5))
+        dc.DrawString("Disk", MyFont, Brushes.Black, x1 - 15, y0 + 5)
         dc.Dispose()
         MyPen.Dispose()
         MyFont.Dispose()

@@ -40,7 +40,7 @@ Public Class PriceList
     Dim PLSPNum As Integer()
     Dim PLPLeft As Integer
     Dim PLSIndex As Integer
-    Dim PLStartbtn As New Button
+    Dim PLStartbtn As Button
     Private Sub PriceList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         PCNo = Cover.PCNoValue
         Session = Cover.SessionValue
