@@ -141,7 +141,7 @@ Public Class PairwiseC
         PCToNextProblem()
     End Sub
 
-    Private Sub ChoiceRignt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceRight.Click
+    Private Sub ChoiceRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoiceRight.Click
         PCBtnCode = 2
         PCLogWriter()
         PCLogCounterP = PCLogCounter
